@@ -467,7 +467,7 @@ Public Class Form1
             ' everywhere. An index above 99999 keeps only its last five digits.
             ProgressBar1.Value = i
             'ファイル名
-            sBmpFile = mFileFolder & "\" & "v" & _
+            sBmpFile = mFileFolder & "/" & "v" & _
             Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".bmp"
             mVideoCurrentTime = mVideoStartTime + i * mFrameRate * NumericUpDown1.Value
 
@@ -620,7 +620,7 @@ Public Class Form1
             ' Kill throws when no file matches, and the empty Catch lets a run in a fresh folder
             ' go on. Removing the old s files keeps a shorter run from leaving extra frames
             ' behind.
-            Kill(mFileFolder & "\" & "s*.jpg")
+            Kill(mFileFolder & "/" & "s*.jpg")
         Catch
         End Try
 
@@ -628,9 +628,9 @@ Public Class Form1
 
             ProgressBar2.Value = i
             'ファイル名
-            sBmpFile = mFileFolder & "\" & "v" & _
+            sBmpFile = mFileFolder & "/" & "v" & _
             Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".bmp"
-            sJpegFile = mFileFolder & "\" & "s" & _
+            sJpegFile = mFileFolder & "/" & "s" & _
             Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".jpg"
             lblPictureName.Text = "静止画:" & Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".jpg"
             'BMPファイルをJPGファイルに変換
@@ -653,9 +653,8 @@ Public Class Form1
         AxWindowsMediaPlayer1.Ctlcontrols.pause()
         trcBarCurrent.Value = CInt(mVideoCurrentTime / mVideoTime * 100)
         ProgressBar2.Visible = False
-        PictureBox2.Image.Dispose()
         ' The BMP frames are intermediate and are all deleted once the JPEGs exist.
-        Kill(mFileFolder & "\" & "v*.bmp")
+        Kill(mFileFolder & "/" & "v*.bmp")
         'HTMLファイル
         Write_html_Animation("s")
 
@@ -690,7 +689,7 @@ Public Class Form1
         ProgressBar2.Visible = True
 
         'ファイル名
-        sBmpFile = mFileFolder & "\" & "v00000" & ".bmp"
+        sBmpFile = mFileFolder & "/" & "v00000" & ".bmp"
 
         readStream = New System.IO.FileStream(sBmpFile, System.IO.FileMode.Open, System.IO.FileAccess.Read)
         PictureBox2.Image = Image.FromStream(readStream)
@@ -710,7 +709,7 @@ Public Class Form1
         ProgressBar2.Step = 1
 
         Try
-            Kill(mFileFolder & "\" & "m*.jpg")
+            Kill(mFileFolder & "/" & "m*.jpg")
         Catch
         End Try
 
@@ -718,9 +717,9 @@ Public Class Form1
 
             ProgressBar2.Value = i
 
-            sBmpFile = mFileFolder & "\" & "v" & _
+            sBmpFile = mFileFolder & "/" & "v" & _
             Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".bmp"
-            sJpegFile = mFileFolder & "\" & "m" & _
+            sJpegFile = mFileFolder & "/" & "m" & _
             Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".jpg"
             lblPictureName.Text = "静止画:" & _
             Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".jpg"
@@ -771,7 +770,7 @@ Public Class Form1
         pic1.Dispose()
         PictureBox4.Visible = False
         ProgressBar2.Visible = False
-        Kill(mFileFolder & "\" & "v*.bmp")
+        Kill(mFileFolder & "/" & "v*.bmp")
         'HTMLファイル
         Write_html_Animation("m")
 
@@ -813,7 +812,7 @@ Public Class Form1
         ProgressBar2.Step = 1
 
         'ファイル名
-        sBmpFile = mFileFolder & "\" & "v" & _
+        sBmpFile = mFileFolder & "/" & "v" & _
         Microsoft.VisualBasic.Right("00000" & Trim(CStr(mFramNum)), 5) & ".bmp"
         ' Both the reference and the starting canvas here are the last captured frame (index
         ' mFramNum), not frame 0.
@@ -825,13 +824,13 @@ Public Class Form1
         pic2 = New Bitmap(PictureBox2.Image)
         pic1 = New Bitmap(PictureBox3.Image)
         Try
-            Kill(mFileFolder & "\" & "m*.jpg")
+            Kill(mFileFolder & "/" & "m*.jpg")
         Catch
         End Try
         For j = 0 To mFramNum
 
             ProgressBar2.Value = j
-            sJpegFile = mFileFolder & "\" & "m" & _
+            sJpegFile = mFileFolder & "/" & "m" & _
               Microsoft.VisualBasic.Right("00000" & Trim(CStr(j)), 5) & ".jpg"
             lblPictureName.Text = "静止画:" & _
             Microsoft.VisualBasic.Right("00000" & Trim(CStr(j)), 5) & ".jpg"
@@ -841,7 +840,7 @@ Public Class Form1
             ' (N+1)(N+2)/2 frame scans. For N = 30 that is 496 full-image passes.
             For i = j To 0 Step -1
 
-                sBmpFile = mFileFolder & "\" & "v" & _
+                sBmpFile = mFileFolder & "/" & "v" & _
                 Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".bmp"
 
                 readStream = New System.IO.FileStream(sBmpFile, _
@@ -884,7 +883,7 @@ Public Class Form1
         pic1.Dispose()
         PictureBox4.Visible = False
         ProgressBar2.Visible = False
-        Kill(mFileFolder & "\" & "v*.bmp")
+        Kill(mFileFolder & "/" & "v*.bmp")
         'HTMLファイル
         Write_html_Animation("m")
 
@@ -921,7 +920,7 @@ Public Class Form1
 
 
         'ファイル名
-        sBmpFile = mFileFolder & "\" & "v00000" & ".bmp"
+        sBmpFile = mFileFolder & "/" & "v00000" & ".bmp"
 
         readStream = New System.IO.FileStream(sBmpFile, System.IO.FileMode.Open, System.IO.FileAccess.Read)
         PictureBox2.Image = Image.FromStream(readStream)
@@ -938,15 +937,15 @@ Public Class Form1
         ProgressBar2.Maximum = mFramNum
         ProgressBar2.Step = 1
         Try
-            Kill(mFileFolder & "\" & "m*.jpg")
+            Kill(mFileFolder & "/" & "m*.jpg")
         Catch
         End Try
         For i = 0 To mFramNum
 
             ProgressBar2.Value = i
-            sBmpFile = mFileFolder & "\" & "v" & _
+            sBmpFile = mFileFolder & "/" & "v" & _
             Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".bmp"
-            sJpegFile = mFileFolder & "\" & "m" & _
+            sJpegFile = mFileFolder & "/" & "m" & _
             Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".jpg"
             lblPictureName.Text = "静止画:" & _
             Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".jpg"
@@ -988,7 +987,7 @@ Public Class Form1
         pic1.Dispose()
         PictureBox4.Visible = False
         ProgressBar2.Visible = False
-        Kill(mFileFolder & "\" & "v*.bmp")
+        Kill(mFileFolder & "/" & "v*.bmp")
         'HTMLファイル
         Write_html_Animation("m")
 
@@ -1043,7 +1042,7 @@ Public Class Form1
         Dim rectangle As New Rectangle(x1, y1, width, height)
 
         'ファイル名
-        sBmpFile = mFileFolder & "\" & "v00000" & ".bmp"
+        sBmpFile = mFileFolder & "/" & "v00000" & ".bmp"
 
         readStream = New System.IO.FileStream(sBmpFile, System.IO.FileMode.Open, System.IO.FileAccess.Read)
         PictureBox2.Image = Image.FromStream(readStream)
@@ -1061,7 +1060,7 @@ Public Class Form1
 
             ProgressBar2.Value = i
 
-            sBmpFile = mFileFolder & "\" & "v" & _
+            sBmpFile = mFileFolder & "/" & "v" & _
             Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".bmp"
             lblPictureName.Text = "静止画:" & _
             Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".bmp"
@@ -1092,7 +1091,7 @@ Public Class Form1
 
         Next i
         lblPictureName.Text = "静止画: Suihei.jpg"
-        sJpegFile = mFileFolder & "\" & "Suihei.jpg"
+        sJpegFile = mFileFolder & "/" & "Suihei.jpg"
         PictureBox2.Image.Save(sJpegFile, System.Drawing.Imaging.ImageFormat.Jpeg)
 
         AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = mVideoStartTime
@@ -1103,7 +1102,7 @@ Public Class Form1
 
         PictureBox4.Visible = False
         ProgressBar2.Visible = False
-        Kill(mFileFolder & "\" & "v*.bmp")
+        Kill(mFileFolder & "/" & "v*.bmp")
 
         btnMax.Visible = True
 
@@ -1153,7 +1152,7 @@ Public Class Form1
         Dim rectangle As New Rectangle(x1, y1, width, height)
 
         'ファイル名
-        sBmpFile = mFileFolder & "\" & "v00000" & ".bmp"
+        sBmpFile = mFileFolder & "/" & "v00000" & ".bmp"
 
         readStream = New System.IO.FileStream(sBmpFile, System.IO.FileMode.Open, System.IO.FileAccess.Read)
         PictureBox2.Image = Image.FromStream(readStream)
@@ -1170,7 +1169,7 @@ Public Class Form1
 
             ProgressBar2.Value = i
 
-            sBmpFile = mFileFolder & "\" & "v" & _
+            sBmpFile = mFileFolder & "/" & "v" & _
             Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".bmp"
             lblPictureName.Text = "静止画:" & _
             Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".bmp"
@@ -1202,7 +1201,7 @@ Public Class Form1
 
         Next i
         lblPictureName.Text = "静止画: Suichoku.jpg"
-        sJpegFile = mFileFolder & "\" & "Suichoku.jpg"
+        sJpegFile = mFileFolder & "/" & "Suichoku.jpg"
         PictureBox2.Image.Save(sJpegFile, System.Drawing.Imaging.ImageFormat.Jpeg)
 
         AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = mVideoStartTime
@@ -1213,7 +1212,7 @@ Public Class Form1
 
         PictureBox4.Visible = False
         ProgressBar2.Visible = False
-        Kill(mFileFolder & "\" & "v*.bmp")
+        Kill(mFileFolder & "/" & "v*.bmp")
 
         btnMax.Visible = True
 
@@ -1278,7 +1277,7 @@ Public Class Form1
         Dim rectangle As New Rectangle(x1, y1, mXMax, mYMax)
 
         'ファイル名
-        sBmpFile = mFileFolder & "\" & "v00000" & ".bmp"
+        sBmpFile = mFileFolder & "/" & "v00000" & ".bmp"
 
         readStream = New System.IO.FileStream(sBmpFile, System.IO.FileMode.Open, System.IO.FileAccess.Read)
         PictureBox2.Image = Image.FromStream(readStream)
@@ -1293,7 +1292,7 @@ Public Class Form1
 
             ProgressBar2.Value = i
 
-            sBmpFile = mFileFolder & "\" & "v" & _
+            sBmpFile = mFileFolder & "/" & "v" & _
             Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".bmp"
             lblPictureName.Text = "静止画:" & _
             Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".bmp"
@@ -1327,7 +1326,7 @@ Public Class Form1
             End If
         Next i
         lblPictureName.Text = "静止画: all.jpg"
-        sJpegFile = mFileFolder & "\" & "all.jpg"
+        sJpegFile = mFileFolder & "/" & "all.jpg"
         PictureBox2.Image.Save(sJpegFile, System.Drawing.Imaging.ImageFormat.Jpeg)
 
         AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = mVideoStartTime
@@ -1338,7 +1337,7 @@ Public Class Form1
 
         PictureBox4.Visible = False
         ProgressBar2.Visible = False
-        Kill(mFileFolder & "\" & "v*.bmp")
+        Kill(mFileFolder & "/" & "v*.bmp")
         mXMax = myXMax
         mYMax = myYMax
 
@@ -1366,7 +1365,7 @@ Public Class Form1
         ProgressBar2.Step = 1
 
         Try
-            Kill(mFileFolder & "\" & "z*.jpg")
+            Kill(mFileFolder & "/" & "z*.jpg")
         Catch
         End Try
 
@@ -1374,9 +1373,9 @@ Public Class Form1
 
             ProgressBar2.Value = i
             'ファイル名
-            sBmpFile = mFileFolder & "\" & "v" & _
+            sBmpFile = mFileFolder & "/" & "v" & _
             Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".bmp"
-            sJpegFile = mFileFolder & "\" & "z" & _
+            sJpegFile = mFileFolder & "/" & "z" & _
             Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".jpg"
             lblPictureName.Text = "静止画:" & Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".jpg"
             'BMPファイルをJPGファイルに変換
@@ -1431,7 +1430,7 @@ Public Class Form1
         AxWindowsMediaPlayer1.Ctlcontrols.pause()
         trcBarCurrent.Value = CInt(mVideoCurrentTime / mVideoTime * 100)
         ProgressBar2.Visible = False
-        Kill(mFileFolder & "\" & "v*.bmp")
+        Kill(mFileFolder & "/" & "v*.bmp")
         'HTMLファイル
         Write_html_Animation("z")
 
@@ -1488,7 +1487,7 @@ Public Class Form1
         myJpegNum = mJpegNum
         Try
             If Radio1.Checked = True Then
-                myFileName = mFileFolder & "\" & "s" & _
+                myFileName = mFileFolder & "/" & "s" & _
                 Microsoft.VisualBasic.Right("00000" & Trim(CStr(myJpegNum)), 5) & ".jpg"
                 lblPictureName.Text = "静止画: s" & Microsoft.VisualBasic.Right("00000" & Trim(CStr(myJpegNum)), 5) & ".jpg"
                 Dim readStream As System.IO.FileStream = New System.IO.FileStream(myFileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
@@ -1496,7 +1495,7 @@ Public Class Form1
                 Me.Refresh()
             End If
             If Radio2.Checked = True Then
-                myFileName = mFileFolder & "\" & "m" & _
+                myFileName = mFileFolder & "/" & "m" & _
                 Microsoft.VisualBasic.Right("00000" & Trim(CStr(myJpegNum)), 5) & ".jpg"
                 lblPictureName.Text = "静止画: m" & Microsoft.VisualBasic.Right("00000" & Trim(CStr(myJpegNum)), 5) & ".jpg"
                 Dim readStream As System.IO.FileStream = New System.IO.FileStream(myFileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
@@ -1504,7 +1503,7 @@ Public Class Form1
                 Me.Refresh()
             End If
             If Radio6.Checked = True Then
-                myFileName = mFileFolder & "\" & "z" & _
+                myFileName = mFileFolder & "/" & "z" & _
                 Microsoft.VisualBasic.Right("00000" & Trim(CStr(myJpegNum)), 5) & ".jpg"
                 lblPictureName.Text = "静止画: z" & Microsoft.VisualBasic.Right("00000" & Trim(CStr(myJpegNum)), 5) & ".jpg"
                 Dim readStream As System.IO.FileStream = New System.IO.FileStream(myFileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
@@ -1782,22 +1781,22 @@ Public Class Form1
         myCount = FreeFile()
         ' The page is named animation_ plus the prefix, for example animation_s.html, and is
         ' rewritten on each run of that mode.
-        FileOpen(myCount, mFileFolder & "\animation_" & mPictureFileName & ".html", OpenMode.Output)
+        FileOpen(myCount, mFileFolder & "/animation_" & mPictureFileName & ".html", OpenMode.Output)
         Print(myCount, mStr)
         FileClose()
         ' The page refers to logo2.gif through logo7.gif in the same folder. These saves create
         ' them from the form's images, so the names here must match those in the HTML.
-        PictureBoxLogo2.Image.Save(mFileFolder & "\logo2.gif", _
+        PictureBoxLogo2.Image.Save(mFileFolder & "/logo2.gif", _
         System.Drawing.Imaging.ImageFormat.Gif)
-        PictureBoxLogo3.Image.Save(mFileFolder & "\logo3.gif", _
+        PictureBoxLogo3.Image.Save(mFileFolder & "/logo3.gif", _
         System.Drawing.Imaging.ImageFormat.Gif)
-        btnLastFrame.Image.Save(mFileFolder & "\logo4.gif", _
+        btnLastFrame.Image.Save(mFileFolder & "/logo4.gif", _
         System.Drawing.Imaging.ImageFormat.Gif)
-        btnNextFrame.Image.Save(mFileFolder & "\logo5.gif", _
+        btnNextFrame.Image.Save(mFileFolder & "/logo5.gif", _
         System.Drawing.Imaging.ImageFormat.Gif)
-        btnPause.Image.Save(mFileFolder & "\logo6.gif", _
+        btnPause.Image.Save(mFileFolder & "/logo6.gif", _
         System.Drawing.Imaging.ImageFormat.Gif)
-        btnPlay.Image.Save(mFileFolder & "\logo7.gif", _
+        btnPlay.Image.Save(mFileFolder & "/logo7.gif", _
         System.Drawing.Imaging.ImageFormat.Gif)
     End Sub
     Private Sub btnMax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMax.Click
