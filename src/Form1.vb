@@ -960,7 +960,7 @@ Public Class Form1
                     color1 = pic1.GetPixel(mX, mY)
                     color2 = bmp.GetPixel(mX, mY)
                     redS = color1.R : greenS = color1.G : blueS = color1.B
-                    redC = color1.R : greenC = color1.G : blueC = color1.B
+                    redC = color2.R : greenC = color2.G : blueC = color2.B
                     If redC <= redS - RGBDif Or redS + RGBDif < redC Or _
                     greenC <= greenS - RGBDif Or greenS + RGBDif < greenC Or _
                     blueC <= blueS - RGBDif Or blueS + RGBDif < blueC Then _
@@ -1455,8 +1455,11 @@ Public Class Form1
         If Radio1.Checked = True Then Call mImageConversion1()
         If Radio2.Checked = True Then
             ' With CheckBox1 checked, frames are overlaid in forward order. Otherwise the reverse
-            ' order is used, so earlier frames end on top.
-            If CheckBox1.Checked = True Then
+            ' order is used, so earlier frames end on top. The colour criterion has only the
+            ' forward order.
+            If RadioRGB.Checked = True Then
+                Call mImageConversion2RGB()
+            ElseIf CheckBox1.Checked = True Then
                 Call mImageConversion2()
             Else
                 Call mImageConversion2Revers()
