@@ -12,6 +12,8 @@ Module Driver
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "part.Tests")
         IO.Directory.CreateDirectory(folder)
         Dim path As String = IO.Path.Combine(folder, name & ".mp4")
+        ' A folder left by an earlier run would hide pictures that this run fails to write.
+        If IO.Directory.Exists(Output(path, "")) Then IO.Directory.Delete(Output(path, ""), True)
         Dim ffmpeg As Process = Process.Start("ffmpeg", "-v error -y -f lavfi -i ""color=" & background & _
             ":s=160x120:r=30:d=2[bg];color=red:s=20x20:r=30:d=2[sq];[bg][sq]overlay=x=10+60*t:y=50"" -pix_fmt yuv444p -qp 0 """ & path & """")
         ffmpeg.WaitForExit()
