@@ -1,9 +1,4 @@
-''' <summary>
-''' The square's centre in the clip is x 20, 50, 80, 110 and 138 in pictures 0 to 4, at y 60.
-''' </summary>
 Public Class ConversionTests
-    ReadOnly SquareX() As Integer = {20, 50, 80, 110, 138}
-
     <Fact>
     Sub StillPicturesGetTheirSlideshowPage()
         Dim path As String = Clip("still")

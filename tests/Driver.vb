@@ -6,6 +6,11 @@
 Module Driver
 
     ''' <summary>
+    ''' The square's centre x in the five pictures that an interval of 15 takes; its centre y is 60.
+    ''' </summary>
+    Friend ReadOnly SquareX() As Integer = {20, 50, 80, 110, 138}
+
+    ''' <summary>
     ''' A 160×120 clip, 2 s at 30 fps: a red 20×20 square moves right 60 px a second from x 10, y 50.
     ''' </summary>
     Function Clip(ByVal name As String, Optional ByVal background As String = "white") As String

@@ -1,10 +1,4 @@
-''' <summary>
-''' Multiple exposure over the five pictures of the moving square, whose centre is x 20, 50, 80,
-''' 110 and 138 at y 60.
-''' </summary>
 Public Class ExposureTests
-    ReadOnly SquareX() As Integer = {20, 50, 80, 110, 138}
-
     ''' <summary>
     ''' Which of the five squares m00004.jpg shows.
     ''' </summary>
