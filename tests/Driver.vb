@@ -33,11 +33,15 @@ Module Driver
     Function Open(ByVal path As String, Optional ByVal interval As Integer = 1) As Form1
         Dim form As New Form1
         form.Show()
-        Raise(form, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {path}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        Drop(form, path)
         Pump(Function() form.Panel2.Visible)
         form.NumericUpDown1.Value = interval
         Return form
     End Function
+
+    Sub Drop(ByVal form As Form1, ByVal path As String)
+        Raise(form, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {path}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+    End Sub
 
     ''' <summary>
     ''' Presses 画像変換 開始 and lets the window repaint.

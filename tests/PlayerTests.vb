@@ -23,11 +23,11 @@ Public Class PlayerTests
 
     <Fact>
     Sub FileThatIsNoVideoLeavesTheProgramWaiting()
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "part.Tests", "notes.txt")
+        Dim path As String = IO.Path.ChangeExtension(Clip("notes"), ".txt")
         IO.File.WriteAllText(path, "no video")
         Using form As New Form1
             form.Show()
-            Raise(form, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {path}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+            Drop(form, path)
             Pump(Function() False, 0.5)
             Assert.True(form.Timer3.Enabled)
             Assert.False(form.Panel2.Visible)
