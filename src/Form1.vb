@@ -547,14 +547,15 @@ Public Class Form1
 
         mFramNum = CInt((mVideoEndTime - mVideoStartTime) / _
         (mFrameRate * NumericUpDown1.Value))
+        ' A range shorter than half a step rounds to 0 frames; the box then takes the whole picture.
+        If mFramNum = 0 Then mFramNum = 1
 
         'マウスクリックのポイントから位置を決定
         If Radio3.Checked = True Then
             mXs = 0
             mX = PictureBox1.Width
             ' The band height is the picture height divided among the frames: 600 px over 20
-            ' frames gives 30 px. A frame count of 0 makes the quotient Infinity, and the
-            ' assignment to an Integer throws OverflowException.
+            ' frames gives 30 px.
             mY = PictureBox1.Height / mFramNum
             mYs = mYPosition - CInt(mY / 2)
             ' Clamps the centre so the band stays inside the picture. mYs is recomputed afterwards
@@ -1413,6 +1414,8 @@ Public Class Form1
                 PictureBox2.Refresh()
                 '後処理
                 picImg.Dispose()
+                g.Dispose()
+                ia.Dispose()
             End If
 
             PictureBox2.Image.Save(sJpegFile, System.Drawing.Imaging.ImageFormat.Jpeg)
@@ -1496,6 +1499,7 @@ Public Class Form1
                 Dim readStream As System.IO.FileStream = New System.IO.FileStream(myFileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                 PictureBox2.Image = Image.FromStream(readStream)
                 Me.Refresh()
+                readStream.Close()
             End If
             If Radio2.Checked = True Then
                 myFileName = mFileFolder & "/" & "m" & _
@@ -1504,6 +1508,7 @@ Public Class Form1
                 Dim readStream As System.IO.FileStream = New System.IO.FileStream(myFileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                 PictureBox2.Image = Image.FromStream(readStream)
                 Me.Refresh()
+                readStream.Close()
             End If
             If Radio6.Checked = True Then
                 myFileName = mFileFolder & "/" & "z" & _
@@ -1512,6 +1517,7 @@ Public Class Form1
                 Dim readStream As System.IO.FileStream = New System.IO.FileStream(myFileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                 PictureBox2.Image = Image.FromStream(readStream)
                 Me.Refresh()
+                readStream.Close()
             End If
         Catch
             Timer2.Enabled = False
@@ -1562,7 +1568,7 @@ Public Class Form1
         Timer2.Enabled = False
         mJpegNum = mJpegNum + 1
         ' Stepping past the last index wraps to 0; Timer2_Tick follows the same rule.
-        If mJpegNum > Int((mVideoEndTime - mVideoStartTime) / _
+        If mJpegNum > CInt((mVideoEndTime - mVideoStartTime) / _
             (mFrameRate * NumericUpDown1.Value)) Then
             mJpegNum = 0
         End If
@@ -1580,7 +1586,7 @@ Public Class Form1
      ByVal e As System.EventArgs) Handles Timer2.Tick
 
         mJpegNum = mJpegNum + 1
-        If mJpegNum > Int((mVideoEndTime - mVideoStartTime) / _
+        If mJpegNum > CInt((mVideoEndTime - mVideoStartTime) / _
             (mFrameRate * NumericUpDown1.Value)) Then
             mJpegNum = 0
         End If

@@ -85,11 +85,14 @@ Public Class ConversionTests
 
     <Fact>
     Sub ViewerStepsWrapsAndPlaysThePictures()
-        Using form As Form1 = Open(Clip("viewer"), 15)
+        Dim path As String = Clip("viewer")
+        Using form As Form1 = Open(path, 15)
             form.Radio1.PerformClick()
             Convert(form)
             form.btnPctNextFrame.PerformClick()
             Assert.Equal("静止画: s00001.jpg", form.lblPictureName.Text)
+            ' The picture on show is not held open, so the next run can delete and rewrite it.
+            IO.File.Open(Output(path, "s00001.jpg"), IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None).Close()
             form.btnPicStarTime.PerformClick()
             form.btnPctLastFrame.PerformClick()
             Assert.Equal("静止画: s00004.jpg", form.lblPictureName.Text)

@@ -95,6 +95,9 @@ Public Class PlayerTests
             form.Radio3.PerformClick()
             Assert.False(form.GroupBoxT.Visible)
             Assert.True(form.lblClickV.Visible AndAlso form.PanelUpper.Visible)
+            ' An interval longer than twice the range rounds to no frames; the band takes the whole picture.
+            form.NumericUpDown1.Value = 150
+            Assert.Equal(form.PictureBox1.Height, form.PanelLeft.Height)
             form.Radio4.PerformClick()
             Assert.True(form.lblClickH.Visible AndAlso Not form.lblClickV.Visible)
             form.Radio6.PerformClick()
