@@ -40,9 +40,15 @@ Public Class PlayerTests
             form.trcBarEnd.Value = 50
             Raise(form.trcBarEnd, "OnScroll", EventArgs.Empty)
             form.btnStartTime.PerformClick()
+            ' Pauses on the tick that moves the slider to 20. Under Mono, DoEvents goes on while the
+            ' timers keep it busy, so a pause after Pump could come at the end of the range.
+            Dim pauseAt20 As EventHandler = Sub(sender, e)
+                                                If form.trcBarCurrent.Value >= 20 Then form.btnPause.PerformClick()
+                                            End Sub
+            AddHandler form.Timer1.Tick, pauseAt20
             form.btnPlay.PerformClick()
-            Pump(Function() form.trcBarCurrent.Value >= 20)
-            form.btnPause.PerformClick()
+            Pump(Function() Not form.Timer1.Enabled)
+            RemoveHandler form.Timer1.Tick, pauseAt20
             Dim position As Double = form.AxWindowsMediaPlayer1.Ctlcontrols.currentPosition
             Assert.InRange(position, 0.2, 0.9)
             Pump(Function() False, 0.3)
