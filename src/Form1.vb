@@ -25,7 +25,7 @@ Public Class Form1
     ''' <summary>
     ''' Seconds per frame; Timer3_Tick sets it to 1/30.
     ''' </summary>
-    Dim mFrameRate As Double 'フレーム間の時間
+    Dim mFrameTime As Double 'フレーム間の時間
     Dim mJpegNum As Integer 'ビデオから変換したJPEGの表示する時の番号
     Dim mJpegSpeed As Integer = 500 'JPEGの表示速度
     ''' <summary>
@@ -194,7 +194,7 @@ Public Class Form1
 
         ' Steps back one 1/30 s frame, but not before the range start. If the step is refused,
         ' mVideoCurrentTime goes back to the actual position.
-        mVideoCurrentTime = AxWindowsMediaPlayer1.Ctlcontrols.currentPosition - mFrameRate
+        mVideoCurrentTime = AxWindowsMediaPlayer1.Ctlcontrols.currentPosition - mFrameTime
         If mVideoCurrentTime >= mVideoStartTime Then
             AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = mVideoCurrentTime
             trcBarCurrent.Value = _
@@ -210,7 +210,7 @@ Public Class Form1
     ByVal e As System.EventArgs) Handles btnNextFrame.Click
 
         Timer1.Enabled = False
-        mVideoCurrentTime = AxWindowsMediaPlayer1.Ctlcontrols.currentPosition + mFrameRate
+        mVideoCurrentTime = AxWindowsMediaPlayer1.Ctlcontrols.currentPosition + mFrameTime
         If mVideoCurrentTime <= mVideoEndTime Then
             AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = mVideoCurrentTime
             trcBarCurrent.Value = _
@@ -431,7 +431,7 @@ Public Class Form1
         ' rounds.
         Label6.Text = "処理する静止画は " & _
         CStr(Int((mVideoEndTime - mVideoStartTime) / _
-        (mFrameRate * NumericUpDown1.Value))) & "枚"
+        (mFrameTime * NumericUpDown1.Value))) & "枚"
         ' The strip height or column width depends on the frame count, so the box is redrawn
         ' whenever the range or interval changes.
         If Radio3.Checked = True Or Radio4.Checked = True Then Call mDrawBox()
@@ -456,7 +456,7 @@ Public Class Form1
         ' with a value of 15 gives 10 / 0.5 = 20, and the loop writes 21 files, v00000 to v00020.
         ' CInt rounds, so the last step can fall up to half a step past mVideoEndTime.
         mFramNum = CInt((mVideoEndTime - mVideoStartTime) / _
-        (mFrameRate * NumericUpDown1.Value))
+        (mFrameTime * NumericUpDown1.Value))
 
         ProgressBar1.Maximum = mFramNum
         ProgressBar1.Step = 1
@@ -469,7 +469,7 @@ Public Class Form1
             'ファイル名
             sBmpFile = mFileFolder & "/" & "v" & _
             Microsoft.VisualBasic.Right("00000" & Trim(CStr(i)), 5) & ".bmp"
-            mVideoCurrentTime = mVideoStartTime + i * mFrameRate * NumericUpDown1.Value
+            mVideoCurrentTime = mVideoStartTime + i * mFrameTime * NumericUpDown1.Value
 
             ' That overshoot can push the percentage above 100. The guard keeps
             ' trcBarCurrent.Value within its Maximum, since a larger value would throw
@@ -546,7 +546,7 @@ Public Class Form1
         Dim mFramNum As Integer
 
         mFramNum = CInt((mVideoEndTime - mVideoStartTime) / _
-        (mFrameRate * NumericUpDown1.Value))
+        (mFrameTime * NumericUpDown1.Value))
         ' A range shorter than half a step rounds to 0 frames; the box then takes the whole picture.
         If mFramNum = 0 Then mFramNum = 1
 
@@ -612,7 +612,7 @@ Public Class Form1
         ProgressBar2.Visible = True
 
         mFramNum = CInt((mVideoEndTime - mVideoStartTime) / _
-        (mFrameRate * NumericUpDown1.Value))
+        (mFrameTime * NumericUpDown1.Value))
 
         ProgressBar2.Maximum = mFramNum
         ProgressBar2.Step = 1
@@ -704,7 +704,7 @@ Public Class Form1
 
 
         mFramNum = CInt((mVideoEndTime - mVideoStartTime) / _
-        (mFrameRate * NumericUpDown1.Value))
+        (mFrameTime * NumericUpDown1.Value))
 
         ProgressBar2.Maximum = mFramNum
         ProgressBar2.Step = 1
@@ -807,7 +807,7 @@ Public Class Form1
         ProgressBar2.Visible = True
 
         mFramNum = CInt((mVideoEndTime - mVideoStartTime) / _
-        (mFrameRate * NumericUpDown1.Value))
+        (mFrameTime * NumericUpDown1.Value))
 
         ProgressBar2.Maximum = mFramNum
         ProgressBar2.Step = 1
@@ -933,7 +933,7 @@ Public Class Form1
 
 
         mFramNum = CInt((mVideoEndTime - mVideoStartTime) / _
-        (mFrameRate * NumericUpDown1.Value))
+        (mFrameTime * NumericUpDown1.Value))
 
         ProgressBar2.Maximum = mFramNum
         ProgressBar2.Step = 1
@@ -1051,7 +1051,7 @@ Public Class Form1
         pic2 = New Bitmap(PictureBox2.Image)
 
         mFramNum = CInt((mVideoEndTime - mVideoStartTime) / _
-        (mFrameRate * NumericUpDown1.Value))
+        (mFrameTime * NumericUpDown1.Value))
 
         ProgressBar2.Maximum = mFramNum
         ProgressBar2.Step = 1
@@ -1161,7 +1161,7 @@ Public Class Form1
         pic2 = New Bitmap(PictureBox2.Image)
 
         mFramNum = CInt((mVideoEndTime - mVideoStartTime) / _
-        (mFrameRate * NumericUpDown1.Value))
+        (mFrameTime * NumericUpDown1.Value))
 
         ProgressBar2.Maximum = mFramNum
         ProgressBar2.Step = 1
@@ -1251,7 +1251,7 @@ Public Class Form1
 
         Dim myPageNum As Integer = 1
         mFramNum = CInt((mVideoEndTime - mVideoStartTime) / _
-        (mFrameRate * NumericUpDown1.Value))
+        (mFrameTime * NumericUpDown1.Value))
 
         ' Finds the smallest square grid that holds every frame. For example, 20 frames give
         ' myPageNum 5, a 5 × 5 grid of 25 cells. With 0 or 1 frame it stays at 1.
@@ -1360,7 +1360,7 @@ Public Class Form1
         ProgressBar2.Visible = True
 
         mFramNum = CInt((mVideoEndTime - mVideoStartTime) / _
-        (mFrameRate * NumericUpDown1.Value))
+        (mFrameTime * NumericUpDown1.Value))
 
         ProgressBar2.Maximum = mFramNum
         ProgressBar2.Step = 1
@@ -1539,7 +1539,7 @@ Public Class Form1
        ByVal e As System.EventArgs) Handles btnPctEndTime.Click
         Timer2.Enabled = False
         mJpegNum = CInt((mVideoEndTime - mVideoStartTime) / _
-        (mFrameRate * NumericUpDown1.Value))
+        (mFrameTime * NumericUpDown1.Value))
         Call mPictureDisplay()
     End Sub
 
@@ -1558,7 +1558,7 @@ Public Class Form1
         If mJpegNum < 0 Then
             ' Stepping back before 0 wraps to the last index.
             mJpegNum = CInt((mVideoEndTime - mVideoStartTime) / _
-            (mFrameRate * NumericUpDown1.Value))
+            (mFrameTime * NumericUpDown1.Value))
         End If
         Call mPictureDisplay()
     End Sub
@@ -1569,7 +1569,7 @@ Public Class Form1
         mJpegNum = mJpegNum + 1
         ' Stepping past the last index wraps to 0; Timer2_Tick follows the same rule.
         If mJpegNum > CInt((mVideoEndTime - mVideoStartTime) / _
-            (mFrameRate * NumericUpDown1.Value)) Then
+            (mFrameTime * NumericUpDown1.Value)) Then
             mJpegNum = 0
         End If
         Call mPictureDisplay()
@@ -1587,7 +1587,7 @@ Public Class Form1
 
         mJpegNum = mJpegNum + 1
         If mJpegNum > CInt((mVideoEndTime - mVideoStartTime) / _
-            (mFrameRate * NumericUpDown1.Value)) Then
+            (mFrameTime * NumericUpDown1.Value)) Then
             mJpegNum = 0
         End If
         Call mPictureDisplay()
@@ -1613,7 +1613,7 @@ Public Class Form1
             mVideoTime = AxWindowsMediaPlayer1.currentMedia.duration
             ' The frame step is fixed at 1/30 s and is not read from the file. Frame stepping and
             ' the conversion interval both assume 30 frames per second.
-            mFrameRate = 1 / 30
+            mFrameTime = 1 / 30
 
             mVideoStartTime = 0
             mVideoCurrentTime = 0
@@ -1663,7 +1663,7 @@ Public Class Form1
             Timer1.Enabled = False
             ' Shown under NumericUpDown1 as its divisor: the interval in seconds is the up-down
             ' value divided by 30.
-            Label4.Text = Fix(1 / mFrameRate)
+            Label4.Text = Fix(1 / mFrameTime)
             Panel2.Visible = True
             Panel2.Enabled = True
 
@@ -1707,13 +1707,13 @@ Public Class Form1
     End Sub
 
     Private Sub Write_html_Animation(ByVal mPictureFileName As String)
-        Dim myCount As Integer
+        Dim myFileNum As Integer
         Dim j As Integer
         Dim mPicNum As Integer
         Dim mStr As String
 
         mPicNum = CInt((mVideoEndTime - mVideoStartTime) / _
-        (mFrameRate * NumericUpDown1.Value))
+        (mFrameTime * NumericUpDown1.Value))
 
         mStr = "<!DOCTYPE HTML PUBLIC " & ControlChars.Quote & "-//W3C//DTD HTML 4.01 Transitional//EN" & ControlChars.Quote & ">" & ControlChars.CrLf
         mStr = mStr & "<HTML>" & ControlChars.CrLf & "<HEAD>" & ControlChars.CrLf
@@ -1787,11 +1787,11 @@ Public Class Form1
 
         ' FreeFile gives an unused file number. FileClose() with no argument closes every file
         ' opened through FileOpen.
-        myCount = FreeFile()
+        myFileNum = FreeFile()
         ' The page is named animation_ plus the prefix, for example animation_s.html, and is
         ' rewritten on each run of that mode.
-        FileOpen(myCount, mFileFolder & "/animation_" & mPictureFileName & ".html", OpenMode.Output)
-        Print(myCount, mStr)
+        FileOpen(myFileNum, mFileFolder & "/animation_" & mPictureFileName & ".html", OpenMode.Output)
+        Print(myFileNum, mStr)
         FileClose()
         ' The page refers to logo2.gif through logo7.gif in the same folder. These saves create
         ' them from the form's images, so the names here must match those in the HTML.
