@@ -1040,8 +1040,6 @@ Public Class Form1
         width = CInt(PanelUpper.Width / PictureBox1.Width * mXMax)
         height = CInt(PanelLeft.Height / PictureBox1.Height * mYMax)
 
-        Dim rectangle As New Rectangle(x1, y1, width, height)
-
         'ファイル名
         sBmpFile = mFileFolder & "/" & "v00000" & ".bmp"
 
@@ -1150,8 +1148,6 @@ Public Class Form1
         width = CInt(PanelUpper.Width / PictureBox1.Width * mXMax)
         height = CInt(PanelLeft.Height / PictureBox1.Height * mYMax)
 
-        Dim rectangle As New Rectangle(x1, y1, width, height)
-
         'ファイル名
         sBmpFile = mFileFolder & "/" & "v00000" & ".bmp"
 
@@ -1229,8 +1225,6 @@ Public Class Form1
     ''' </summary>
     Private Sub mImageConversion5()
         Dim i As Integer 'jpegファイルに変換する時のカウンター
-        Dim x1 As Integer
-        Dim y1 As Integer
         Dim x2 As Integer
         Dim y2 As Integer
         Dim width As Integer
@@ -1270,12 +1264,8 @@ Public Class Form1
         PictureBox4.Visible = True
         ProgressBar2.Visible = True
 
-        x1 = 0
-        y1 = 0
         width = mXMax
         height = mYMax
-
-        Dim rectangle As New Rectangle(x1, y1, mXMax, mYMax)
 
         'ファイル名
         sBmpFile = mFileFolder & "/" & "v00000" & ".bmp"
@@ -1388,11 +1378,10 @@ Public Class Form1
                 ' Image.FromFile keeps the BMP file open until the image is disposed. picImg is
                 ' disposed on every pass, so the final Kill of v*.bmp can delete the file.
                 Dim picImg As Image = Image.FromFile(sBmpFile)
-                ' image1 is the same object as PictureBox2.Image, so drawing on it changes the
-                ' composite in place. The following Save writes the picture accumulated so far.
-                Dim image1 As Image = PictureBox2.Image
+                ' Drawing on PictureBox2.Image changes the composite in place. The following Save
+                ' writes the picture accumulated so far.
                 'Graphicsオブジェクトを作成
-                Dim g As Graphics = Graphics.FromImage(image1)
+                Dim g As Graphics = Graphics.FromImage(PictureBox2.Image)
                 '半透明のImageAttributesをつくる
                 Dim ia As New System.Drawing.Imaging.ImageAttributes()
                 Dim cm As New System.Drawing.Imaging.ColorMatrix()
@@ -1488,14 +1477,12 @@ Public Class Form1
     Private Sub mPictureDisplay()
 
         Dim myFileName As String
-        Dim myJpegNum As Integer
 
-        myJpegNum = mJpegNum
         Try
             If Radio1.Checked = True Then
                 myFileName = mFileFolder & "/" & "s" & _
-                Microsoft.VisualBasic.Right("00000" & Trim(CStr(myJpegNum)), 5) & ".jpg"
-                lblPictureName.Text = "静止画: s" & Microsoft.VisualBasic.Right("00000" & Trim(CStr(myJpegNum)), 5) & ".jpg"
+                Microsoft.VisualBasic.Right("00000" & Trim(CStr(mJpegNum)), 5) & ".jpg"
+                lblPictureName.Text = "静止画: s" & Microsoft.VisualBasic.Right("00000" & Trim(CStr(mJpegNum)), 5) & ".jpg"
                 Dim readStream As System.IO.FileStream = New System.IO.FileStream(myFileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                 PictureBox2.Image = Image.FromStream(readStream)
                 Me.Refresh()
@@ -1503,8 +1490,8 @@ Public Class Form1
             End If
             If Radio2.Checked = True Then
                 myFileName = mFileFolder & "/" & "m" & _
-                Microsoft.VisualBasic.Right("00000" & Trim(CStr(myJpegNum)), 5) & ".jpg"
-                lblPictureName.Text = "静止画: m" & Microsoft.VisualBasic.Right("00000" & Trim(CStr(myJpegNum)), 5) & ".jpg"
+                Microsoft.VisualBasic.Right("00000" & Trim(CStr(mJpegNum)), 5) & ".jpg"
+                lblPictureName.Text = "静止画: m" & Microsoft.VisualBasic.Right("00000" & Trim(CStr(mJpegNum)), 5) & ".jpg"
                 Dim readStream As System.IO.FileStream = New System.IO.FileStream(myFileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                 PictureBox2.Image = Image.FromStream(readStream)
                 Me.Refresh()
@@ -1512,8 +1499,8 @@ Public Class Form1
             End If
             If Radio6.Checked = True Then
                 myFileName = mFileFolder & "/" & "z" & _
-                Microsoft.VisualBasic.Right("00000" & Trim(CStr(myJpegNum)), 5) & ".jpg"
-                lblPictureName.Text = "静止画: z" & Microsoft.VisualBasic.Right("00000" & Trim(CStr(myJpegNum)), 5) & ".jpg"
+                Microsoft.VisualBasic.Right("00000" & Trim(CStr(mJpegNum)), 5) & ".jpg"
+                lblPictureName.Text = "静止画: z" & Microsoft.VisualBasic.Right("00000" & Trim(CStr(mJpegNum)), 5) & ".jpg"
                 Dim readStream As System.IO.FileStream = New System.IO.FileStream(myFileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                 PictureBox2.Image = Image.FromStream(readStream)
                 Me.Refresh()
@@ -1726,7 +1713,7 @@ Public Class Form1
         mStr = mStr & "  picture1=new Array();" & ControlChars.CrLf
         ' The page numbers its pictures 1 to mPicNum. Picture 0 is only the first IMG source, so
         ' it is not in the array.
-        mStr = mStr & "  for ( i=1; i<=" & Int(mPicNum) & "; i++){" & ControlChars.CrLf
+        mStr = mStr & "  for ( i=1; i<=" & mPicNum & "; i++){" & ControlChars.CrLf
         mStr = mStr & "    picture1[i] = new Image();" & ControlChars.CrLf
         mStr = mStr & "  };" & ControlChars.CrLf
         For j = 1 To mPicNum
