@@ -178,9 +178,8 @@ Public Class Form1
     Private Sub btnEndTime_Click( _
         ByVal sender As System.Object, _
         ByVal e As System.EventArgs) Handles btnEndTime.Click
-        ' 29 / 29 / 29 evaluates left to right to 1/29, about 0.034 s. The player therefore parks
-        ' just over one 1/30 s frame before the range end.
-        AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = mVideoEndTime - 29 / 29 / 29
+        ' 1/29 s, about 0.034 s, parks the player just over one 1/30 s frame before the range end.
+        AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = mVideoEndTime - 1 / 29
         AxWindowsMediaPlayer1.Ctlcontrols.play()
         AxWindowsMediaPlayer1.Ctlcontrols.pause()
         trcBarCurrent.Value = CInt(mVideoEndTime / mVideoTime * 100)
@@ -318,7 +317,7 @@ Public Class Form1
         If AxWindowsMediaPlayer1.Ctlcontrols.currentPosition >= mVideoEndTime Then
             ' Same 1/29 s step back as btnEndTime_Click. The timer then stops, so the bar stays at
             ' the end.
-            AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = mVideoEndTime - 29 / 29 / 29
+            AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = mVideoEndTime - 1 / 29
             AxWindowsMediaPlayer1.Ctlcontrols.play()
             AxWindowsMediaPlayer1.Ctlcontrols.pause()
             Timer1.Enabled = False
